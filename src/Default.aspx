@@ -1,0 +1,3 @@
+<%@ Page %>
+<!DOCTYPE html>
+<html><body><a href="error/edithalicense.aspx">High Availability License</a></body></html>

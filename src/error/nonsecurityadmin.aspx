@@ -1,0 +1,3 @@
+<%@ Page %>
+<!DOCTYPE html>
+<html><body><p>Only a security administrator with the right role can open that page.</p></body></html>
