@@ -10,7 +10,7 @@ dotnet build src -nologo -v q
 pgrep mariadbd >/dev/null || service mariadb start
 mariadb -e "CREATE DATABASE IF NOT EXISTS backend; CREATE USER IF NOT EXISTS backend@'127.0.0.1' IDENTIFIED BY 'backend'; GRANT ALL ON backend.* TO backend@'127.0.0.1'"
 mariadb backend < schema.sql
-pkill -f fastcgi-mono-server4 || true
+while pkill -f fastcgi-mono-server4; do sleep 1; done
 nginx -p "$PWD/stubs" -c nginx.conf -s stop 2>/dev/null || true
 setsid fastcgi-mono-server4 /applications=/:"$PWD/src" /socket=tcp:127.0.0.1:9000 > /tmp/backend-site.log 2>&1 &
 until (: < /dev/tcp/127.0.0.1/9000) 2>/dev/null; do sleep 1; done
