@@ -11,8 +11,7 @@ pgrep mariadbd >/dev/null || service mariadb start
 mariadb -e "CREATE DATABASE IF NOT EXISTS backend; CREATE USER IF NOT EXISTS backend@'127.0.0.1' IDENTIFIED BY 'backend'; GRANT ALL ON backend.* TO backend@'127.0.0.1'"
 mariadb backend < schema.sql
 while pkill -f fastcgi-mono-server4; do sleep 1; done
-nginx -p "$PWD/stubs" -c nginx.conf -s stop 2>/dev/null || true
 setsid fastcgi-mono-server4 /applications=/:"$PWD/src" /socket=tcp:127.0.0.1:9000 > /tmp/backend-site.log 2>&1 &
 until (: < /dev/tcp/127.0.0.1/9000) 2>/dev/null; do sleep 1; done
-nginx -p "$PWD/stubs" -c nginx.conf
+nginx -p "$PWD/stubs" -c nginx.conf -s reload 2>/dev/null || nginx -p "$PWD/stubs" -c nginx.conf
 echo "http://127.0.0.1:8080/error/edithalicense.aspx"
