@@ -39,7 +39,8 @@ Public Class EditHALicenseTests
         Throw New TimeoutException(Text)
     End Sub
 
-    Private Shared Function PostBack(ByVal Http As HttpClient, ByVal Target As String) As String
+    Private Shared Function PostBack(ByVal Target As String) As String
+        Dim Http = Client("admin")
         Dim Page = Http.GetStringAsync(Site).Result
         Dim Form As New Dictionary(Of String, String) From {{"__EVENTTARGET", Target}, {"__EVENTARGUMENT", ""}, {"RegistrationName", "New Name"}, {"NoLicenses", "10"}, {"RegistrationKey", "K-2"}}
         For Each Field In {"__VIEWSTATE", "__EVENTVALIDATION"}
@@ -72,7 +73,7 @@ Public Class EditHALicenseTests
     <InlineData("CancelButton", "Acme|0||K-1")>
     Public Sub SaveStoresAndCancelDoesNotThenBothLeave(ByVal Button As String, ByVal Stored As String)
         StoreLicence()
-        Assert.Contains("top.document.location.href = '/';", PostBack(Client("admin"), Button))
+        Assert.Contains("top.document.location.href = '/';", PostBack(Button))
         Assert.Equal(Stored, StoredLicence())
     End Sub
 
@@ -84,7 +85,7 @@ Public Class EditHALicenseTests
         Try
             File.WriteAllText(Config, Settings.Replace("""PassiveNode"" value=""False""", """PassiveNode"" value=""True"""))
             WaitUntilPageReads("<a id=""SaveButton"" class=""aspNetDisabled stLink2_Disabled"">")
-            PostBack(Client("admin"), "SaveButton")
+            PostBack("SaveButton")
             Assert.Equal("Acme|0||K-1", StoredLicence())
         Finally
             File.WriteAllText(Config, Settings)
