@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.Net.HttpWebRequest
 Imports System.Web
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
