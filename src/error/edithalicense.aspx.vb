@@ -15,8 +15,7 @@ Partial Public Class error_edithalicense
 
             RegistrationName.Focus()
 
-            Dim ErrorMsg As String = ""
-            Dim tmpDataTable As New DataTable
+            Dim tmpDataTable As DataTable
 
             If Not Passwordstate.SecurityAdmin.QueryIfSecurityAdminRole("PS License Information") Then Response.Redirect("/error/nonsecurityadmin.aspx", True)
             tmpDataTable = Passwordstate.License.QueryLicensesNoDisplayLabel("High Availability")
