@@ -50,14 +50,12 @@ Partial Public Class error_edithalicense
     Protected Sub SaveButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         Passwordstate.License.UpdateHALicenseKey(LicenseType.Text, RegistrationName.Text, NoLicenses.Text, SupportExpires.Text, RegistrationKey.Text)
         ' Setting top's location navigates the whole window, even when this page sits in a frame.
-        Dim Str As String = "top.document.location.href = '/';"
-        ScriptManager.RegisterStartupScript(Me, Me.GetType, "RedirectJS", Str.ToString, True)
+        ScriptManager.RegisterStartupScript(Me, Me.GetType, "RedirectJS", "top.document.location.href = '/';", True)
     End Sub
 
 
     Protected Sub CancelButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
-        Dim Str As String = "top.document.location.href = '/';"
-        ScriptManager.RegisterStartupScript(Me, Me.GetType, "RedirectJS", Str.ToString, True)
+        ScriptManager.RegisterStartupScript(Me, Me.GetType, "RedirectJS", "top.document.location.href = '/';", True)
     End Sub
 
 
